@@ -1,0 +1,31 @@
+' Makes the rows that a test needs, in the site's database, under numbers and names of its own.
+Public Module Data
+    Private ReadOnly Random As New Random()
+
+    Public Function NewDigits(ByVal Count As Integer) As String
+        SyncLock Random
+            Return Random.Next(CInt(10 ^ (Count - 1)), CInt(10 ^ Count)).ToString()
+        End SyncLock
+    End Function
+
+    Public Function NewName() As String
+        SyncLock Random
+            Return New String(Enumerable.Range(0, 8).Select(Function(i) ChrW(AscW("A"c) + Random.Next(26))).ToArray())
+        End SyncLock
+    End Function
+
+    ' A log entry for the patient with the doctor on the consult date; the patient is born on 1 January 1990.
+    Public Sub AddLog(ByVal PtNo As String, ByVal PtName As String, ByVal DoCode As String, ByVal ConsultDate As Date)
+        Using Conn As New NpgsqlConnection(ConfigurationManager.ConnectionStrings("CAS").ConnectionString)
+            Conn.Open()
+            Dim Cmd As New NpgsqlCommand("INSERT INTO patient VALUES (@ptno, @ptname, 'Female', '1990-01-01') ON CONFLICT DO NOTHING;" &
+                " INSERT INTO doctor VALUES (@docode, 'DR ' || @docode) ON CONFLICT DO NOTHING;" &
+                " INSERT INTO erx_log (dlc_ptno, dlc_docode, dlc_vscslno, dld_vsddate, dlc_msg) VALUES (@ptno, @docode, '1', @date, 'Drug not found')", Conn)
+            Cmd.Parameters.AddWithValue("ptno", PtNo)
+            Cmd.Parameters.AddWithValue("ptname", PtName)
+            Cmd.Parameters.AddWithValue("docode", DoCode)
+            Cmd.Parameters.AddWithValue("date", NpgsqlTypes.NpgsqlDbType.Date, ConsultDate)
+            Cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+End Module
