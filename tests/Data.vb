@@ -14,18 +14,23 @@ Public Module Data
         End SyncLock
     End Function
 
-    ' A log entry for the patient with the doctor on the consult date; the patient is born on 1 January 1990.
-    Public Sub AddLog(ByVal PtNo As String, ByVal PtName As String, ByVal DoCode As String, ByVal ConsultDate As Date)
+    ' Runs the statements with the values as parameters @p0, @p1 and so on.
+    Public Sub Execute(ByVal Sql As String, ParamArray Values() As Object)
         Using Conn As New NpgsqlConnection(ConfigurationManager.ConnectionStrings("CAS").ConnectionString)
             Conn.Open()
-            Dim Cmd As New NpgsqlCommand("INSERT INTO patient VALUES (@ptno, @ptname, 'Female', '1990-01-01') ON CONFLICT DO NOTHING;" &
-                " INSERT INTO doctor VALUES (@docode, 'DR ' || @docode) ON CONFLICT DO NOTHING;" &
-                " INSERT INTO erx_log (dlc_ptno, dlc_docode, dlc_vscslno, dld_vsddate, dlc_msg) VALUES (@ptno, @docode, '1', @date, 'Drug not found')", Conn)
-            Cmd.Parameters.AddWithValue("ptno", PtNo)
-            Cmd.Parameters.AddWithValue("ptname", PtName)
-            Cmd.Parameters.AddWithValue("docode", DoCode)
-            Cmd.Parameters.AddWithValue("date", NpgsqlTypes.NpgsqlDbType.Date, ConsultDate)
+            Dim Cmd As New NpgsqlCommand(Sql, Conn)
+            For i As Integer = 0 To Values.Length - 1
+                Cmd.Parameters.AddWithValue("p" & i, Values(i))
+            Next
             Cmd.ExecuteNonQuery()
         End Using
+    End Sub
+
+    ' A log entry for the patient with the doctor on the consult date; the patient is born on 1 January 1990.
+    Public Sub AddLog(ByVal PtNo As String, ByVal PtName As String, ByVal DoCode As String, ByVal ConsultDate As Date)
+        Execute("INSERT INTO patient VALUES (@p0, @p1, 'Female', '1990-01-01') ON CONFLICT DO NOTHING;" &
+            " INSERT INTO doctor VALUES (@p2, 'DR ' || @p2) ON CONFLICT DO NOTHING;" &
+            " INSERT INTO erx_log (dlc_ptno, dlc_docode, dlc_vscslno, dld_vsddate, dlc_msg) VALUES (@p0, @p2, '1', @p3, 'Drug not found')",
+            PtNo, PtName, DoCode, ConsultDate.Date)
     End Sub
 End Module

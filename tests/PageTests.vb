@@ -81,4 +81,16 @@ Public Class PageTests
         Assert.Empty(Site.PatientNumbers(Delta))
         Assert.Contains("$('#Txtptno').val('');$('#hdndocode').val('');$('#hdnPdCode').val('');$('#TxtPtname').val('');$('#txtDoctor').val('');$('#txtFromDate').val('');$('#TxtToDate').val('');", Delta)
     End Sub
+
+    <Fact>
+    Public Sub DoctorDictionaryAnswersMatchingDoctors()
+        Dim Code As String = "Q" & NewDigits(6), Name As String = NewName()
+        Execute("INSERT INTO doctor VALUES (@p0, @p1)", Code, "DR " & Name)
+        Dim Doctor As String = "{""code"":""" & Code & """,""name"":""DR " & Name & """}"
+        Dim Client As New HttpClient()
+        For Each Term As String In {Code.Substring(0, 4).ToLowerInvariant(), Name.Substring(2, 4).ToLowerInvariant()}
+            Assert.Contains(Doctor, Client.GetStringAsync("http://127.0.0.1:8080/EMR/DoctorDictionary.ashx?term=" & Term).Result)
+        Next
+        Assert.DoesNotContain(Doctor, Client.GetStringAsync("http://127.0.0.1:8080/EMR/DoctorDictionary.ashx?term=" & Code.Substring(1)).Result)
+    End Sub
 End Class

@@ -32,13 +32,7 @@ Namespace Cylaza.Sysatro.CAS.Domain
                 Cmd.Parameters.AddWithValue("ptname", strPtName)
             End If
             Cmd.CommandText = strSql & " ORDER BY l.dld_edtdate DESC"
-            Dim Data As New DataTable
-            Using Conn As New NpgsqlConnection(ConfigurationManager.ConnectionStrings("CAS").ConnectionString)
-                Cmd.Connection = Conn
-                Dim Adapter As New NpgsqlDataAdapter(Cmd)
-                Adapter.Fill(Data)
-            End Using
-            Return Data
+            Return Database.Fill(Cmd)
         End Function
     End Class
 End Namespace
