@@ -10,7 +10,6 @@ Public Class PageTests
         AddLog(PtNo, Name, "D1", Today.AddDays(-10))
         AddLog(OldPtNo, Name, "D1", Today.AddDays(-11))
         Dim Html As String = New Site().Html
-        Assert.Contains("id=""txtFromDate""", Html)
         Assert.Matches("id=""txtFromDate""[^>]* value=""" & Day(Today.AddDays(-10)) & """", Html)
         Assert.Matches("id=""TxtToDate""[^>]* value=""" & Day(Today) & """", Html)
         Dim Numbers As List(Of String) = Site.PatientNumbers(Html)
