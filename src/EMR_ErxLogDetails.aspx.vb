@@ -5,9 +5,9 @@ Partial Public Class EMR_ErxLogDetails
     Inherits System.Web.UI.Page
     Implements System.Web.SessionState.IRequiresSessionState
 
-    Private Function LoadPatient() As Boolean
+    Private Function LoadERxLog() As Boolean
         Dim Data As New DataTable
-        Dim objPatient As New eRxBLL
+        Dim objERx As New eRxBLL
         Dim objGenF As New GenFunction
         Dim dtFromDate As Date
         ' A blank field skips conversion, leaving the date at its default value.
@@ -18,7 +18,7 @@ Partial Public Class EMR_ErxLogDetails
         If TxtToDate.Value.Trim <> "" Then
             objGenF.ConvertToDate(TxtToDate.Value, dtTodate, "dd/MM/yyyy")
         End If
-        Data = objPatient.GetERxLog(Txtptno.Value, hdndocode.Value, "", dtFromDate, dtTodate, TxtPtname.Value)
+        Data = objERx.GetERxLog(Txtptno.Value, hdndocode.Value, "", dtFromDate, dtTodate, TxtPtname.Value)
         rptErx.DataSource = Data
         rptErx.DataBind()
         Return True
@@ -33,7 +33,7 @@ Partial Public Class EMR_ErxLogDetails
             txtFromDate.Value = objGenF.GetDateString(dtFromDate, "dd/MM/yyyy")
             TxtToDate.Value = objGenF.GetDateString(dtTodate, "dd/MM/yyyy")
             objGenF.CheckSession()
-            LoadPatient()
+            LoadERxLog()
         End If
     End Sub
     Protected Sub btnClear_ServerClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClear.ServerClick
@@ -52,7 +52,7 @@ Partial Public Class EMR_ErxLogDetails
     End Sub
     Protected Sub btnSearch_ServerClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSearch.ServerClick
         Dim Data As New DataTable
-        Dim OBJ As New eRxBLL
+        Dim objERx As New eRxBLL
         Dim objGenF As New GenFunction
 
         If Txtptno.Value.Trim.Length > 0 Then
@@ -70,7 +70,7 @@ Partial Public Class EMR_ErxLogDetails
         If TxtToDate.Value.Trim <> "" Then
             objGenF.ConvertToDate(TxtToDate.Value, dtTodate, "dd/MM/yyyy")
         End If
-        Data = OBJ.GetERxLog(Txtptno.Value, hdndocode.Value, "", dtFromDate, dtTodate, TxtPtname.Value)
+        Data = objERx.GetERxLog(Txtptno.Value, hdndocode.Value, "", dtFromDate, dtTodate, TxtPtname.Value)
         rptErx.DataSource = Data
         rptErx.DataBind()
     End Sub
