@@ -6,7 +6,7 @@ Partial Public Class EMR_ErxLogDetails
     Implements System.Web.SessionState.IRequiresSessionState
 
     Private Function LoadERxLog() As Boolean
-        Dim Data As New DataTable
+        Dim Data As DataTable
         Dim objERx As New eRxBLL
         Dim objGenF As New GenFunction
         Dim dtFromDate As Date
@@ -51,7 +51,7 @@ Partial Public Class EMR_ErxLogDetails
         ScriptManager.RegisterClientScriptBlock(Me, Me.GetType(), DateTime.Now.ToString("yyyyMMddHHmmss"), Script, True)
     End Sub
     Protected Sub btnSearch_ServerClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSearch.ServerClick
-        Dim Data As New DataTable
+        Dim Data As DataTable
         Dim objERx As New eRxBLL
         Dim objGenF As New GenFunction
 
